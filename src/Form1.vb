@@ -577,10 +577,8 @@ Partial Public Class Form1
 
     Private Sub DrawGraph()
         Try
-            ' A failure inside DrawGraphThread happens on the new thread and is not caught by this
-            ' Try. Only failures in creating or starting the thread land in this Catch.
-            Dim tThread As New System.Threading.Thread(AddressOf DrawGraphThread)
-            tThread.Start()
+            ' DrawGraphThread runs on the UI thread, since it sets controls and draws text.
+            DrawGraphThread()
         Catch ex As Exception
         End Try
     End Sub
