@@ -196,10 +196,13 @@ Partial Public Class Form1
             gGraph.DrawRectangle(cBlackPen, New Rectangle(iLeftAlign, pbGraph.Height - 40 - iDivs, iBarWidth, iDivs))
             gGraph.DrawLine(cBlackPen, 40, 10, 40, pbGraph.Height - 40)
             gGraph.DrawLine(cBlackPen, 40, pbGraph.Height - 40, pbGraph.Width - 10, pbGraph.Height - 40)
-            ' The image is assigned only after all drawing has finished. The empty Catch means any
-            ' failure leaves the previous chart in place.
+            ' The image is assigned only after all drawing has finished, so a failure leaves the
+            ' previous chart in place and the Catch shows its message. The replaced chart is disposed.
+            gGraph.Dispose()
+            If pbGraph.Image IsNot Nothing Then pbGraph.Image.Dispose()
             pbGraph.Image = bmap
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
         End Try
     End Sub
@@ -384,8 +387,11 @@ Partial Public Class Form1
             Next
             gGraph.DrawLine(cBlackPen, 40, 10, 40, pbGraph.Height - 40)
             gGraph.DrawLine(cBlackPen, 40, pbGraph.Height - 40, pbGraph.Width - 10, pbGraph.Height - 40)
+            gGraph.Dispose()
+            If pbGraph.Image IsNot Nothing Then pbGraph.Image.Dispose()
             pbGraph.Image = bmap
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
         End Try
     End Sub
@@ -569,8 +575,11 @@ Partial Public Class Form1
 
             gGraph.DrawLine(cBlackPen, 40, 10, 40, pbGraph.Height - 40)
             gGraph.DrawLine(cBlackPen, 40, pbGraph.Height - 40, pbGraph.Width - 10, pbGraph.Height - 40)
+            gGraph.Dispose()
+            If pbGraph.Image IsNot Nothing Then pbGraph.Image.Dispose()
             pbGraph.Image = bmap
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
         End Try
     End Sub
@@ -580,6 +589,7 @@ Partial Public Class Form1
             ' DrawGraphThread runs on the UI thread, since it sets controls and draws text.
             DrawGraphThread()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
