@@ -1,5 +1,4 @@
 Imports System.Drawing.Drawing2D
-Imports System.Threading
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -203,7 +202,6 @@ Partial Public Class Form1
             pbGraph.Image = bmap
         Catch ex As Exception
             MsgBox(ex.Message)
-        Finally
         End Try
     End Sub
 
@@ -392,7 +390,6 @@ Partial Public Class Form1
             pbGraph.Image = bmap
         Catch ex As Exception
             MsgBox(ex.Message)
-        Finally
         End Try
     End Sub
 
@@ -580,7 +577,6 @@ Partial Public Class Form1
             pbGraph.Image = bmap
         Catch ex As Exception
             MsgBox(ex.Message)
-        Finally
         End Try
     End Sub
 
