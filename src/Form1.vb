@@ -400,7 +400,7 @@ Partial Public Class Form1
         Dim cWhiteBrush As SolidBrush
         Dim iWi As Integer
         Dim iMr As Integer
-        Dim iMr2 As Integer
+        Dim iMrNext As Integer
         Dim iChunk As Integer
         Dim iBarWidth As Integer
         Dim fFontS As Font
@@ -412,7 +412,7 @@ Partial Public Class Form1
         Dim iFontStringFormatCenterBot As StringFormat
         Dim iTargetSize As Integer
         Dim iLeftPad As Integer
-        Dim iDivs30 As Integer
+        Dim iDivsNext As Integer
         Dim iRed As Integer
         Dim iGreen As Integer
         Dim iBlue As Integer
@@ -505,69 +505,69 @@ Partial Public Class Form1
                 ' A vertical gridline and velocity label appear every 20 px, that is every 200
                 ' m/s.
                 If iWi Mod 20 = 0 Then
-                    gGraph.DrawLine(cGridPen(2), 40 + iWi, 10, 40 + iWi, pbGraph.Height - 35)
+                    gGraph.DrawLine(cGridPen(2), iLeftPad + iWi, 10, iLeftPad + iWi, pbGraph.Height - 35)
                     gGraph.DrawString(iVelo, fFontT, cBrush, iLeftPad + iWi, pbGraph.Height - 32, iFontStringFormatCenterBot)
                 End If
 
                 iMr = ZCalcDamage(rocket, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = ZCalcDamage(rocket, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(0, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = ZCalcDamage(rocket, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(0, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = CalcDamage(rocket, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = CalcDamage(rocket, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(0, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = CalcDamage(rocket, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(0, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = ZCalcDamage(standard, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = ZCalcDamage(standard, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(2, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = ZCalcDamage(standard, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(2, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = CalcDamage(standard, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = CalcDamage(standard, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(2, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = CalcDamage(standard, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(2, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = ZCalcDamage(heavy, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = ZCalcDamage(heavy, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(4, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = ZCalcDamage(heavy, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(4, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = CalcDamage(heavy, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = CalcDamage(heavy, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(4, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = CalcDamage(heavy, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(4, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = ZCalcDamage(cruise, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = ZCalcDamage(cruise, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(6, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = ZCalcDamage(cruise, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(6, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = CalcDamage(cruise, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = CalcDamage(cruise, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(6, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = CalcDamage(cruise, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(6, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = ZCalcDamage(torpedo, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = ZCalcDamage(torpedo, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(8, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = ZCalcDamage(torpedo, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(8, 1), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
 
                 iMr = CalcDamage(torpedo, iTargetSize, iVelo)
                 iDivs = iMr / iChunk
-                iMr2 = CalcDamage(torpedo, iTargetSize, iVelo + 20)
-                iDivs30 = iMr2 / iChunk
-                gGraph.DrawLine(cBrushPens(8, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivs30)
+                iMrNext = CalcDamage(torpedo, iTargetSize, iVelo + 20)
+                iDivsNext = iMrNext / iChunk
+                gGraph.DrawLine(cBrushPens(8, 0), iLeftPad + iWi, pbGraph.Height - 40 - iDivs, iLeftPad + iWi + 2, pbGraph.Height - 40 - iDivsNext)
             Next
 
             gGraph.DrawLine(cBlackPen, 40, 10, 40, pbGraph.Height - 40)
