@@ -582,14 +582,14 @@ Partial Public Class Form1
 
     Private Sub DrawGraph()
         Try
-            ' DrawGraphThread runs on the UI thread, since it sets controls and draws text.
-            DrawGraphThread()
+            ' DrawSelectedGraph runs on the UI thread, since it sets controls and draws text.
+            DrawSelectedGraph()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
 
-    Private Sub DrawGraphThread()
+    Private Sub DrawSelectedGraph()
 
         ' Case order follows the cDisplay items Range, Damage and Velocity. Each case enables the
         ' selectors its calculation reads. Range uses cMB, cMP, cBVel and cBFli. Damage and
